@@ -74,7 +74,7 @@ Public Class Form1
     End Sub
     Public Function GetAppPath() As String
 
-        Return Path.GetDirectoryName(GetExecutingAssembly().GetName().CodeBase).ToString & "\".Replace("\\", "\")
+        Return Path.GetDirectoryName(GetExecutingAssembly().Location).ToString & "\".Replace("\\", "\")
 
     End Function
 
