@@ -68,6 +68,7 @@ Public Class Form1
         ' Waits at most 500 ms. A program still running after that is left running, and "Done" is
         ' shown anyway.
         myProcess.WaitForExit(500)
+        myProcess.Close()
         Me.lblStatus.Text += "Done" & vbCrLf
         Me.lblStatus.Update()
 
