@@ -59,7 +59,7 @@ Public Class Form1
         ' Forces a repaint, because the UI thread stays blocked through WaitForExit and the Sleep
         ' calls.
         Me.lblStatus.Update()
-        Dim myProcess = New System.Diagnostics.Process
+        Dim myProcess As System.Diagnostics.Process
 
         ' Example: "\Program Files\RemoteDebug\" + "target\" + "armv4i" + "\" + "CMAccept.exe".
         ' GetAppPath must end in a backslash.
