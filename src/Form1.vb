@@ -75,7 +75,7 @@ Public Class Form1
     End Sub
     Public Function GetAppPath() As String
 
-        Return Path.GetDirectoryName(GetExecutingAssembly().Location).ToString & "\".Replace("\\", "\")
+        Return Path.GetDirectoryName(GetExecutingAssembly().Location) & "\"
 
     End Function
 
