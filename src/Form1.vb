@@ -20,7 +20,6 @@ Public Class Form1
     ''' </summary>
     Private Function GetProcessorType() As String
         Dim iSysInfo As SystemInfo = DeviceManagement.SystemInformation
-        Dim iPlatform As String = DeviceManagement.PlatformName
 
         Select Case iSysInfo.ProcessorArchitecture
             Case 5

@@ -1,6 +1,6 @@
 ' Stand-in for the Windows CE device that the OpenNETCF Smart Device Framework reads: it has only
 ' the members RemoteDebug calls. Each value comes from an environment variable (CE_PROCESSOR_ARCHITECTURE,
-' CE_PROCESSOR_TYPE, CE_PLATFORM_NAME), and where that is unset, from this machine.
+' CE_PROCESSOR_TYPE), and where that is unset, from this machine.
 Imports System.Runtime.InteropServices
 
 Namespace Global.OpenNETCF.WindowsCE
@@ -36,14 +36,6 @@ Namespace Global.OpenNETCF.WindowsCE
         Public Shared ReadOnly Property SystemInformation As SystemInfo
             Get
                 Return New SystemInfo()
-            End Get
-        End Property
-
-        Public Shared ReadOnly Property PlatformName As String
-            Get
-                Dim name As String = Environment.GetEnvironmentVariable("CE_PLATFORM_NAME")
-                If String.IsNullOrEmpty(name) Then Return Environment.OSVersion.Platform.ToString()
-                Return name
             End Get
         End Property
     End Class
